@@ -13,14 +13,15 @@ Public Class SuperMeatBoyControlStation
         'C
         Try
             ' Dir$ returns an empty string when no file matches, so a missing save is skipped
-            ' quietly. Each path has its own Try, so an IOException here is swallowed and the
-            ' remaining paths are still tried. Any other exception type ends the handler.
+            ' quietly. Each path has its own Try, so an IOException here, such as a save in use by
+            ' the running game, is shown and the remaining paths are still tried. Any other
+            ' exception type ends the handler.
             If Dir$("C:\Steam\steamapps\common\super meat boy\UserData\savegame.dat") <> "" Then
                 My.Computer.FileSystem.DeleteFile("C:\Steam\steamapps\common\super meat boy\UserData\savegame.dat")
             End If
 
         Catch ex As System.IO.IOException
-
+            MsgBox(ex.Message)
         End Try
 
         'D
@@ -30,7 +31,7 @@ Public Class SuperMeatBoyControlStation
             End If
 
         Catch ex As System.IO.IOException
-
+            MsgBox(ex.Message)
         End Try
 
         'A
@@ -40,7 +41,7 @@ Public Class SuperMeatBoyControlStation
             End If
 
         Catch ex As System.IO.IOException
-
+            MsgBox(ex.Message)
         End Try
 
         'F
@@ -50,7 +51,7 @@ Public Class SuperMeatBoyControlStation
             End If
 
         Catch ex As System.IO.IOException
-
+            MsgBox(ex.Message)
         End Try
 
         'E
@@ -60,7 +61,7 @@ Public Class SuperMeatBoyControlStation
             End If
 
         Catch ex As System.IO.IOException
-
+            MsgBox(ex.Message)
         End Try
 
         'x86
@@ -71,7 +72,7 @@ Public Class SuperMeatBoyControlStation
             End If
 
         Catch ex As System.IO.IOException
-
+            MsgBox(ex.Message)
         End Try
         'C
         Try
@@ -80,7 +81,7 @@ Public Class SuperMeatBoyControlStation
             End If
 
         Catch ex As System.IO.IOException
-
+            MsgBox(ex.Message)
         End Try
 
 
